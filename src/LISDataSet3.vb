@@ -1,0 +1,6 @@
+Partial Class LISDataSet3
+    Partial Class RETURNSTATUSDataTable
+
+    End Class
+
+End Class
