@@ -280,7 +280,7 @@ Class Session
             Case &H28
                 If r.ReadByte() = 0 Then Return Nothing
                 Dim b = r.ReadBytes(3)
-                Return Date.MinValue.AddDays(b(0) Or (b(1) << 8) Or (b(2) << 16)).ToString("yyyy-MM-dd")
+                Return Date.MinValue.AddDays(b(0) Or (CInt(b(1)) << 8) Or (CInt(b(2)) << 16)).ToString("yyyy-MM-dd")
             Case &H6F
                 r.ReadByte()
                 If r.ReadByte() = 0 Then Return Nothing
