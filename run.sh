@@ -14,7 +14,7 @@ start_server() {
   local port=$1; shift
   dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll "$@" --port "$port" &
   server=$!
-  trap 'kill $server 2>/dev/null || true' EXIT
+  trap 'kill $server 2>/dev/null || true; rm -rf "${work:-}"' EXIT
   for _ in $(seq 150); do
     (exec 3<>"/dev/tcp/127.0.0.1/$port") 2>/dev/null && return
     kill -0 "$server" 2>/dev/null || { echo "the SQL Server stand-in did not start" >&2; exit 1; }
